@@ -61,7 +61,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.BTN_DISCONNECT.Location = New System.Drawing.Point(249, 22)
         Me.BTN_DISCONNECT.Name = "BTN_DISCONNECT"
-        Me.BTN_DISCONNECT.Size = New System.Drawing.Size(70, 20)
+        Me.BTN_DISCONNECT.Size = New System.Drawing.Size(70, 22)
         Me.BTN_DISCONNECT.TabIndex = 2
         Me.BTN_DISCONNECT.Text = "Disconnect"
         '
@@ -69,7 +69,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.BTN_CONNECT.Location = New System.Drawing.Point(176, 22)
         Me.BTN_CONNECT.Name = "BTN_CONNECT"
-        Me.BTN_CONNECT.Size = New System.Drawing.Size(68, 20)
+        Me.BTN_CONNECT.Size = New System.Drawing.Size(68, 22)
         Me.BTN_CONNECT.TabIndex = 1
         Me.BTN_CONNECT.Text = "Connect"
         '
@@ -103,7 +103,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.BTN_SEND.Location = New System.Drawing.Point(198, 22)
         Me.BTN_SEND.Name = "BTN_SEND"
-        Me.BTN_SEND.Size = New System.Drawing.Size(68, 20)
+        Me.BTN_SEND.Size = New System.Drawing.Size(68, 22)
         Me.BTN_SEND.TabIndex = 3
         Me.BTN_SEND.Text = "Send"
         '
@@ -188,7 +188,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.TXT_URLCOMP.Location = New System.Drawing.Point(212, 337)
         Me.TXT_URLCOMP.Name = "TXT_URLCOMP"
-        Me.TXT_URLCOMP.Size = New System.Drawing.Size(53, 12)
+        Me.TXT_URLCOMP.Size = New System.Drawing.Size(53, 14)
         Me.TXT_URLCOMP.TabIndex = 59
         Me.TXT_URLCOMP.TabStop = True
         Me.TXT_URLCOMP.Text = "download"
@@ -206,7 +206,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.TXT_URLMANUAL.Location = New System.Drawing.Point(97, 351)
         Me.TXT_URLMANUAL.Name = "TXT_URLMANUAL"
-        Me.TXT_URLMANUAL.Size = New System.Drawing.Size(41, 12)
+        Me.TXT_URLMANUAL.Size = New System.Drawing.Size(41, 14)
         Me.TXT_URLMANUAL.TabIndex = 57
         Me.TXT_URLMANUAL.TabStop = True
         Me.TXT_URLMANUAL.Text = "manual"
@@ -231,7 +231,7 @@ Partial Public Class TelnetGuiApp
         '
         Me.label11.Location = New System.Drawing.Point(10, 324)
         Me.label11.Name = "label11"
-        Me.label11.Size = New System.Drawing.Size(308, 27)
+        Me.label11.Size = New System.Drawing.Size(308, 28)
         Me.label11.TabIndex = 54
         Me.label11.Text = "This application requires the ActiveSocket COM component (ASocket.dll) to be inst" & _
         "alled. If not, please"
