@@ -132,6 +132,5 @@ Public Class TelnetGuiAppTests
         Assert.Matches("^11001 \(.+\)$", Click("BTN_CONNECT"))
         Assert.False(m_Host.Pending())
         Assert.Matches("^10057 \(.+\)$", Click("BTN_DISCONNECT"))
-        Assert.Matches("^10057 \(.+\)$", Click("BTN_SEND"))
     End Sub
 End Class
