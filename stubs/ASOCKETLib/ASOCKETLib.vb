@@ -22,9 +22,7 @@ Public Class Socket
 
     Public Sub Connect(ByVal host As String, ByVal port As Integer)
         Try
-            If m_Client IsNot Nothing Then m_Client.Close()
-            m_Client = Nothing
-            m_Pending.Clear()
+            CloseClient()
             If host = "" Then Throw New SocketException(WSAHOST_NOT_FOUND)
             m_Client = New TcpClient(host, port)
             LastError = 0
@@ -55,18 +53,14 @@ Public Class Socket
 
     Public Sub Disconnect()
         If m_Client Is Nothing Then LastError = WSAENOTCONN : Exit Sub
-        m_Client.Close()
-        m_Client = Nothing
+        CloseClient()
         LastError = 0
     End Sub
 
     Public ReadOnly Property ConnectionState As Integer
         Get
             ' Readable with nothing to read means the host has closed its side.
-            If m_Client IsNot Nothing AndAlso m_Client.Client.Poll(0, SelectMode.SelectRead) AndAlso m_Client.Available = 0 Then
-                m_Client.Close()
-                m_Client = Nothing
-            End If
+            If m_Client IsNot Nothing AndAlso m_Client.Client.Poll(0, SelectMode.SelectRead) AndAlso m_Client.Available = 0 Then CloseClient()
             Return If(m_Client Is Nothing, 0, m_Constants.asCONN_CONNECTED)
         End Get
     End Property
@@ -74,6 +68,12 @@ Public Class Socket
     Public Function GetErrorDescription(ByVal n As Integer) As String
         Return New SocketException(n).Message
     End Function
+
+    Private Sub CloseClient()
+        If m_Client IsNot Nothing Then m_Client.Close()
+        m_Client = Nothing
+        m_Pending.Clear()
+    End Sub
 
     Private Sub Send(ByVal data As Byte())
         If m_Client Is Nothing Then LastError = WSAENOTCONN : Exit Sub
