@@ -88,7 +88,7 @@ Partial Public Class TelnetGuiApp
 
     End Sub
 
-    Private Sub TXT_URLCOMP_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles TXT_URLCOMP.LinkClicked
+    Private Sub TXT_URLCOMP_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles TXT_URLCOMP.LinkClicked
         System.Diagnostics.Process.Start("http://www.bradenor.com/files/activsocket/asocket.dll")
 
     End Sub
