@@ -119,7 +119,7 @@ Partial Public Class TelnetGuiApp
         '
         'TXT_RESULT
         '
-        Me.TXT_RESULT.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TXT_RESULT.ForeColor = System.Drawing.Color.FromArgb(0, 0, 192)
         Me.TXT_RESULT.Location = New System.Drawing.Point(60, 19)
         Me.TXT_RESULT.Name = "TXT_RESULT"
         Me.TXT_RESULT.Size = New System.Drawing.Size(261, 16)
@@ -128,7 +128,7 @@ Partial Public Class TelnetGuiApp
         '
         'Label1
         '
-        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(0, 0, 192)
         Me.Label1.Location = New System.Drawing.Point(12, 19)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(42, 16)
